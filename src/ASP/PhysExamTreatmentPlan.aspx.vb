@@ -21,32 +21,6 @@ Namespace ASP
         Private Shared __stringResource As Object
         Private Shared __fileDependencies As Object
 
-        ''' <summary>
-        ''' Each field is set inside its builder method, so it stays Nothing until
-        ''' FrameworkInitialize has built the tree. Code that runs before that point must not read
-        ''' these fields.
-        ''' </summary>
-        Protected WithEvents spTitle As HtmlGenericControl
-        Protected WithEvents divLbl_pId As HtmlGenericControl
-        Protected WithEvents divLbl_IpNo As HtmlGenericControl
-        Protected WithEvents div_Doctor As HtmlGenericControl
-        Protected WithEvents divLbl_PatientName As HtmlGenericControl
-        Protected WithEvents divLbl_AdmitDate As HtmlGenericControl
-        Protected WithEvents divLbl_BedNo As HtmlGenericControl
-        Protected WithEvents div_prsntComplaint As HtmlGenericControl
-        Protected WithEvents div_History As HtmlGenericControl
-        Protected WithEvents div_vitalSign As HtmlGenericControl
-        Protected WithEvents div_GenExam As HtmlGenericControl
-        Protected WithEvents div_LExm As HtmlGenericControl
-        Protected WithEvents div_AssemtDiag As HtmlGenericControl
-        Protected WithEvents div_admisPtPlan As HtmlGenericControl
-        Protected WithEvents div_AproxCost As HtmlGenericControl
-        Protected WithEvents div_docName As HtmlGenericControl
-        Protected WithEvents div_date As HtmlGenericControl
-        Protected WithEvents Div_Entry As HtmlGenericControl
-        Protected WithEvents PrintAreaDiv As HtmlGenericControl
-        Protected WithEvents frmPrintPreview As HtmlForm
-
         <DebuggerNonUserCode()>
         Public Sub New()
             MyBase.New()
