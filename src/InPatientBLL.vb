@@ -10,19 +10,19 @@ Namespace Cylaza.Mediware.CAS.Domain
     Public Class InPatientBLL
 
         ''' <summary>
-        ''' The admissions whose patient number or admission number is the number given, latest first.
+        ''' The admissions of the patient whose number is given, latest first.
         ''' </summary>
         Public Function GetPatientAdmissonsList(ByVal Number As String) As DataTable
             Return GetDataTable("SELECT IP_NO, Pt_No, AdmitDate, DoctorName FROM Admissions " &
-                                "WHERE Pt_No = @Number OR IP_NO = @Number ORDER BY AdmitDate DESC",
+                                "WHERE Pt_No = @Number ORDER BY AdmitDate DESC",
                                 New NpgsqlParameter("Number", Number))
         End Function
 
         ''' <summary>
-        ''' The admission with its patient's name, sex and age.
+        ''' The admission with its patient's number, name, sex and age.
         ''' </summary>
         Public Function GetInPatientInfo(ByVal IpNo As String) As DataTable
-            Return GetDataTable("SELECT a.AdmitDate, p.PatientName, p.Sex, p.YearAge, p.MonthAge, p.DayAge, a.BedNo, a.DoctorName " &
+            Return GetDataTable("SELECT a.Pt_No, a.AdmitDate, p.PatientName, p.Sex, p.YearAge, p.MonthAge, p.DayAge, a.BedNo, a.DoctorName " &
                                 "FROM Admissions a JOIN Patients p ON p.Pt_No = a.Pt_No WHERE a.IP_NO = @IpNo",
                                 New NpgsqlParameter("IpNo", IpNo))
         End Function

@@ -61,42 +61,42 @@ Partial Class NS_Default
 
             If Request("IP_NO") Is Nothing Then
                 PatientAdmission = InPatientBLL.GetPatientAdmissonsList(Request("PT_NO"))
-                AdmiitedDoctorDetail = InPatientBLL.GetPatientAdmissonsList(PatientAdmission.Rows(0).Item("IP_NO").ToString)
+                AdmiitedDoctorDetail = InPatientBLL.GetInPatientInfo(PatientAdmission.Rows(0).Item("IP_NO").ToString)
             Else
-                AdmiitedDoctorDetail = InPatientBLL.GetPatientAdmissonsList(Request.QueryString("IP_NO").ToString)
+                AdmiitedDoctorDetail = InPatientBLL.GetInPatientInfo(Request.QueryString("IP_NO").ToString)
             End If
 
             PhyExamTrtmntPlan = InPatientBLL.GetPatient_AdmissionTreatmentSummary(CStr(AdmiitedDoctorDetail.Rows(0).Item("Pt_No")), CDate(AdmiitedDoctorDetail.Rows(0).Item("AdmitDate")), "")
 
             div_prsntComplaint.InnerText = PhyExamTrtmntPlan.Rows(0).Item("Complaints") & ". " & PhyExamTrtmntPlan.Rows(0).Item("Followup")
-            div_History.InnerText = PhyExamTrtmntPlan.Rows(0).Item("History")
+            div_History.InnerText = Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("History"))
 
             Dim StrVitalSigns As String
             StrVitalSigns = "<table  cellpadding='3' cellspacing='1' border='0' width='40%' style='margin-bottom: 25px;margin-top: 20px; line-height: 15px;'>"
 
             StrVitalSigns = StrVitalSigns + "<tr  bgcolor='#e3e2e2'>"
-            StrVitalSigns = StrVitalSigns + "<td>RR<td>"
-            StrVitalSigns = StrVitalSigns + "<td>Pulse<td>"
-            StrVitalSigns = StrVitalSigns + "<td>BP<td>"
-            StrVitalSigns = StrVitalSigns + "<td>Temp<td>"
-            StrVitalSigns = StrVitalSigns + "<td>Weight<td>"
+            StrVitalSigns = StrVitalSigns + "<td>RR</td>"
+            StrVitalSigns = StrVitalSigns + "<td>Pulse</td>"
+            StrVitalSigns = StrVitalSigns + "<td>BP</td>"
+            StrVitalSigns = StrVitalSigns + "<td>Temp</td>"
+            StrVitalSigns = StrVitalSigns + "<td>Weight</td>"
             StrVitalSigns = StrVitalSigns + "</tr>"
 
             StrVitalSigns = StrVitalSigns + "<tr  bgcolor='white'>"
-            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_RESPIRATION"))) & "<td>"
-            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_PULSE"))) & "<td>"
-            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_SBP"))) & "/" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_DBP"))) & "<td>"
-            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_TEMPRATURE"))) & "<td>"
-            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_WEIGHT"))) & "<td>"
+            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_RESPIRATION"))) & "</td>"
+            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_PULSE"))) & "</td>"
+            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_SBP"))) & "/" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_DBP"))) & "</td>"
+            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_TEMPRATURE"))) & "</td>"
+            StrVitalSigns = StrVitalSigns + "<td>" & Server.HtmlEncode(Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("OPN_WEIGHT"))) & "</td>"
             StrVitalSigns = StrVitalSigns + "</tr>"
 
             StrVitalSigns = StrVitalSigns + "</table>"
 
             div_vitalSign.InnerHtml = StrVitalSigns
 
-            div_GenExam.InnerText = PhyExamTrtmntPlan.Rows(0).Item("GeneralExam")
-            div_LExm.InnerText = PhyExamTrtmntPlan.Rows(0).Item("LocalExam")
-            div_AssemtDiag.InnerText = PhyExamTrtmntPlan.Rows(0).Item("Diagnosis")
+            div_GenExam.InnerText = Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("GeneralExam"))
+            div_LExm.InnerText = Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("LocalExam"))
+            div_AssemtDiag.InnerText = Convert.ToString(PhyExamTrtmntPlan.Rows(0).Item("Diagnosis"))
 
             Dim Admstrn As String
 
@@ -111,7 +111,7 @@ Partial Class NS_Default
 
             div_AproxCost.InnerText = "Rs." & PhyExamTrtmntPlan.Rows(0).Item("ADM_COST") & "/"
 
-            div_docName.InnerText = AdmiitedDoctorDetail.Rows(0).Item("DoctorName")
+            div_docName.InnerText = Convert.ToString(AdmiitedDoctorDetail.Rows(0).Item("DoctorName"))
             div_date.InnerText = Date.Now.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
 
         Catch ex As Exception

@@ -12,21 +12,17 @@ Public Class InPatientBLLTests
     End Sub
 
     <Fact>
-    Public Sub AdmissionsByPatientNumberLatestFirstAndByAdmissionNumberThatOne()
+    Public Sub AdmissionsOfThePatientNumberOnlyLatestFirst()
         Dim ByPatient As DataTable = InPatientBLL.GetPatientAdmissonsList(Rows.PatientA)
         Assert.Equal({Rows.LatestAdmission, Rows.EarlierAdmission}, ByPatient.Rows.Cast(Of DataRow).Select(Function(r) r.Item("IP_NO").ToString))
         Assert.Equal("Dr. Rao", ByPatient.Rows(0).Item("DoctorName"))
-
-        Dim ByAdmission As DataTable = InPatientBLL.GetPatientAdmissonsList(Rows.EarlierAdmission)
-        Assert.Equal(1, ByAdmission.Rows.Count)
-        Assert.Equal(Rows.PatientA, ByAdmission.Rows(0).Item("Pt_No"))
-        Assert.Equal(New Date(2026, 1, 10, 9, 30, 0), ByAdmission.Rows(0).Item("AdmitDate"))
     End Sub
 
     <Fact>
     Public Sub InPatientInfoGivesMissingAgesBedAndDoctorAsDBNull()
         Dim Info As DataRow = InPatientBLL.GetInPatientInfo(Rows.AdmissionB).Rows(0)
         Assert.Equal("Ben Test", Info.Item("PatientName"))
+        Assert.Equal(Rows.PatientB, Info.Item("Pt_No"))
         For Each Column As String In {"YearAge", "MonthAge", "DayAge", "BedNo", "DoctorName"}
             Assert.IsType(Of DBNull)(Info.Item(Column))
         Next

@@ -40,7 +40,7 @@ Public Class PageTests
         Assert.Equal("W2-11", Div(Page, "divLbl_BedNo"))
         Assert.Equal("Latest complaint. Latest follow-up", Div(Page, "div_prsntComplaint"))
         Assert.Equal("Latest history", Div(Page, "div_History"))
-        Assert.Contains("<td>18<td><td>88<td><td>130/85<td><td>99.1<td><td>70<td>", Div(Page, "div_vitalSign"))
+        Assert.Contains("<td>18</td><td>88</td><td>130/85</td><td>99.1</td><td>70</td>", Div(Page, "div_vitalSign"))
         Assert.Equal("Latest general", Div(Page, "div_GenExam"))
         Assert.Equal("Latest local", Div(Page, "div_LExm"))
         Assert.Equal("Latest diagnosis", Div(Page, "div_AssemtDiag"))
@@ -60,6 +60,16 @@ Public Class PageTests
         Assert.Equal("Earlier complaint. Earlier follow-up", Div(Page, "div_prsntComplaint"))
         Assert.Equal("Rs.900.00/", Div(Page, "div_AproxCost"))
         Assert.Equal("Dr. Early", Div(Page, "div_docName"))
+    End Sub
+
+    <Fact>
+    Public Sub EmptyNoteFieldsAndNoDoctorPrintBlankAndTheRestStillFills()
+        Dim Page As String = GetPage("?PT_NO=" & Rows.PatientB)
+        Assert.Equal("Ben complaint.", Div(Page, "div_prsntComplaint"))
+        For Each Id As String In {"div_History", "div_GenExam", "div_LExm", "div_AssemtDiag", "div_docName"}
+            Assert.Equal("", Div(Page, Id))
+        Next
+        Assert.Equal(Date.Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), Div(Page, "div_date"))
     End Sub
 
     <Fact>

@@ -4,7 +4,8 @@ Imports Npgsql
 ''' <summary>
 ''' Rows that a test class puts into the database and removes again. Patient A has an earlier and a
 ''' latest admission, each with its day's note, and a note on the day before the latest admission;
-''' patient B has no ages and an admission with no bed and no doctor.
+''' patient B has no ages and a later admission with no bed and no doctor, whose number is patient
+''' A's number, and its day's note has only a complaint.
 ''' </summary>
 Public Class TestPatients
     Implements IDisposable
@@ -13,7 +14,7 @@ Public Class TestPatients
     Public ReadOnly PatientB As String = PatientA & "B"
     Public ReadOnly EarlierAdmission As String = PatientA & "-1"
     Public ReadOnly LatestAdmission As String = PatientA & "-2"
-    Public ReadOnly AdmissionB As String = PatientB & "-3"
+    Public ReadOnly AdmissionB As String = PatientA
 
     Public Sub New()
         Execute("INSERT INTO Patients VALUES (@p0, 'Asha Test', 'F', 34, 5, 6), (@p1, 'Ben Test', 'M', NULL, NULL, NULL)", PatientA, PatientB)
@@ -22,6 +23,7 @@ Public Class TestPatients
         AddNote("2026-01-10 10:00", "Earlier", 900)
         AddNote("2026-02-28 18:00", "DayBefore", 1)
         AddNote("2026-03-01 16:00", "Latest", 1500)
+        Execute("INSERT INTO AdmissionNotes (Pt_No, NoteDate, Complaints) VALUES (@p0, '2026-04-02 09:00', 'Ben complaint')", PatientB)
     End Sub
 
     ''' <summary>A note of patient A whose text columns all start with the tag.</summary>
