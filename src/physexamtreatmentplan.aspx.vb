@@ -25,7 +25,7 @@ Partial Class NS_Default
 
             Dim AgeString As String = "<span>"
 
-            AgeString = AgeString & Server.HtmlEncode(Convert.ToString(objGr.GetGender(CStr(InPatientDataTable.Rows(0).Item("Sex"))))) & " /"
+            AgeString = AgeString & Server.HtmlEncode(objGr.GetGender(CStr(InPatientDataTable.Rows(0).Item("Sex")))) & " /"
 
             If Not IsDBNull(InPatientDataTable.Rows(0).Item("YearAge")) Then
                 AgeString = AgeString & Server.HtmlEncode(InPatientDataTable.Rows(0).Item("YearAge").ToString) & "Y "
